@@ -41,10 +41,10 @@ Public Class frmmain
         time = Now()
 
 
-        objWMIService = GetObject("winmgmts:\\.\root\default:Systemrestore")
-
-
         Try
+            objWMIService = GetObject("winmgmts:\\.\root\default:Systemrestore")
+
+
             If objWMIService IsNot Nothing Then
 
                 lblstatus.Text = "Generating Restore Point, Please Wait)"

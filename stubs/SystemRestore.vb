@@ -1,6 +1,7 @@
 ' Stand-in for Windows System Restore, reached through WMI, for builds off Windows, where there is
 ' no WMI or COM. It keeps the restore points as lines of RestorePoints.txt in the folder that the
-' environment variable SYSTEMRESTORE_DIR names; without that folder System Restore is disabled.
+' environment variable SYSTEMRESTORE_DIR names; without that variable there is no System Restore
+' service to reach, and without that folder System Restore is disabled.
 
 Imports System.IO
 
@@ -8,9 +9,10 @@ Public Module SystemRestoreMoniker
 
     Public Const SystemRestorePath As String = "winmgmts:\\.\root\default:Systemrestore"
 
-    ' frmmain's unqualified GetObject resolves here; any other path goes on to the VB runtime.
+    ' frmmain's unqualified GetObject resolves here; any other path, or this one with no service to
+    ' reach, goes on to the VB runtime, which has no WMI to give.
     Public Function GetObject(ByVal PathName As String) As Object
-        If String.Equals(PathName, SystemRestorePath, StringComparison.OrdinalIgnoreCase) Then
+        If String.Equals(PathName, SystemRestorePath, StringComparison.OrdinalIgnoreCase) AndAlso Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable("SYSTEMRESTORE_DIR")) Then
             Return New SystemRestore()
         End If
         Return Interaction.GetObject(PathName)

@@ -6,6 +6,12 @@ Imports Xunit
 ' The jobs of the main window, run through frmmain as the program's start creates it: the
 ' default instance that MyApplication.OnCreateMainForm hands to the framework.
 Public Class FrmMainTests
+    Implements IDisposable
+
+    ' After each test, so that one that fails midway leaves no main form with a running timer.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Global.QuickRestoreMaker.My.MyProject.Forms.frmmain = Nothing
+    End Sub
 
     Private Shared Function ShowMainForm() As frmmain
         Dim form As frmmain = Global.QuickRestoreMaker.My.MyProject.Forms.frmmain
@@ -72,11 +78,13 @@ Public Class FrmMainTests
         form.Close()
     End Sub
 
-    ' Without its folder System Restore is disabled; where the point can't be written it fails.
+    ' With no service to reach (no folder named) or without its folder System Restore is disabled;
+    ' where the point can't be written it fails.
     <Theory>
+    <InlineData(Nothing, "System Restore is currently Disabled")>
     <InlineData(False, "System Restore is currently Disabled")>
     <InlineData(True, "Error creating a Restore Point")>
-    Public Sub CreateRestorePointReportsAFailure(ByVal folderExists As Boolean, ByVal message As String)
+    Public Sub CreateRestorePointReportsAFailure(ByVal folderExists As Boolean?, ByVal message As String)
         Dim form As frmmain = ShowMainForm()
         Dim folder As String = NewFolder()
         If folderExists Then
@@ -84,7 +92,7 @@ Public Class FrmMainTests
         Else
             Directory.Delete(folder)
         End If
-        CreateRestorePoint(form, folder)
+        CreateRestorePoint(form, If(folderExists Is Nothing, Nothing, folder))
         Assert.StartsWith(message, form.lblstatus.Text)
         Assert.Equal(0, form.Progress.Value)
         Assert.True(form.btnexit.Enabled)
