@@ -42,7 +42,6 @@ Public Class FrmMainTests
         Assert.True(form.Visible)
         Assert.NotNull(form.BackgroundImage)
         Assert.NotNull(form.Icon)
-        form.Close()
     End Sub
 
     <Fact>
@@ -53,7 +52,6 @@ Public Class FrmMainTests
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.txtname, {EventArgs.Empty})
         Assert.Equal("", form.txtname.Text)
         Assert.False(form.lblstatus.Visible)
-        form.Close()
     End Sub
 
     <Fact>
@@ -75,7 +73,6 @@ Public Class FrmMainTests
         Assert.Equal({"1", "12", "100", "Before the update"}, {fields(0), fields(2), fields(3), fields(4)})
         Assert.True(form.btnexit.Enabled)
         Assert.True(form.lnktwc.Enabled)
-        form.Close()
     End Sub
 
     ' With no service to reach (no folder named) or without its folder System Restore is disabled;
@@ -97,7 +94,6 @@ Public Class FrmMainTests
         Assert.Equal(0, form.Progress.Value)
         Assert.True(form.btnexit.Enabled)
         Assert.True(form.lnktwc.Enabled)
-        form.Close()
     End Sub
 
 End Class
