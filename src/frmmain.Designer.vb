@@ -25,7 +25,7 @@ Partial Class frmmain
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmmain))
         Me.lblstatus = New System.Windows.Forms.Label
-        Me.btnapplyexit = New System.Windows.Forms.Button
+        Me.btncreate = New System.Windows.Forms.Button
         Me.Progress = New System.Windows.Forms.ProgressBar
         Me.timrrestore = New System.Windows.Forms.Timer(Me.components)
         Me.lnktwc = New System.Windows.Forms.LinkLabel
@@ -46,15 +46,15 @@ Partial Class frmmain
         Me.lblstatus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblstatus.Visible = False
         '
-        'btnapplyexit
+        'btncreate
         '
-        Me.btnapplyexit.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnapplyexit.Location = New System.Drawing.Point(202, 58)
-        Me.btnapplyexit.Name = "btnapplyexit"
-        Me.btnapplyexit.Size = New System.Drawing.Size(151, 25)
-        Me.btnapplyexit.TabIndex = 2
-        Me.btnapplyexit.Text = "Create Restore Point"
-        Me.btnapplyexit.UseVisualStyleBackColor = True
+        Me.btncreate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btncreate.Location = New System.Drawing.Point(202, 58)
+        Me.btncreate.Name = "btncreate"
+        Me.btncreate.Size = New System.Drawing.Size(151, 25)
+        Me.btncreate.TabIndex = 2
+        Me.btncreate.Text = "Create Restore Point"
+        Me.btncreate.UseVisualStyleBackColor = True
         '
         'Progress
         '
@@ -124,7 +124,7 @@ Partial Class frmmain
         Me.Controls.Add(Me.btnexit)
         Me.Controls.Add(Me.lnktwc)
         Me.Controls.Add(Me.Progress)
-        Me.Controls.Add(Me.btnapplyexit)
+        Me.Controls.Add(Me.btncreate)
         Me.Controls.Add(Me.txtname)
         Me.Controls.Add(Me.lblstatus)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
@@ -139,7 +139,7 @@ Partial Class frmmain
 
     End Sub
     Friend WithEvents lblstatus As System.Windows.Forms.Label
-    Friend WithEvents btnapplyexit As System.Windows.Forms.Button
+    Friend WithEvents btncreate As System.Windows.Forms.Button
     Friend WithEvents Progress As System.Windows.Forms.ProgressBar
     Friend WithEvents timrrestore As System.Windows.Forms.Timer
     Friend WithEvents lnktwc As System.Windows.Forms.LinkLabel

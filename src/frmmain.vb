@@ -2,7 +2,7 @@ Imports System
 
 Public Class frmmain
 
-    Private Sub btnapplyexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnapplyexit.Click
+    Private Sub btncreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncreate.Click
 
         btnexit.Enabled = False
         lblname.Enabled = False

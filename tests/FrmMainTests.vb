@@ -23,7 +23,7 @@ Public Class FrmMainTests
     ' Clicks Create Restore Point and runs the timer until it stops.
     Private Shared Sub CreateRestorePoint(ByVal form As frmmain, ByVal folder As String)
         Environment.SetEnvironmentVariable("SYSTEMRESTORE_DIR", folder)
-        form.btnapplyexit.PerformClick()
+        form.btncreate.PerformClick()
         Do While form.timrrestore.Enabled
             Application.DoEvents()
             Threading.Thread.Sleep(10)
