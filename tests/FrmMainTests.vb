@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports QuickRestoreMaker
 Imports Xunit
 
-' The jobs of the main window, run through frmmain as the program's start creates it: the
+' What the main window does, run through frmmain as the program's start creates it: the
 ' default instance that MyApplication.OnCreateMainForm hands to the framework.
 Public Class FrmMainTests
     Implements IDisposable
